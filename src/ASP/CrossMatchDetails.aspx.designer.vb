@@ -1431,7 +1431,7 @@ Namespace ASP
             Me.UPDpanel = ctrl
             ctrl.ContentTemplate = CType(New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control8)), ITemplate)
             ctrl.ID = "UPDpanel"
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%; box-sizing:border-box;")
+            TryCast(CObj(ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%;height:100%; box-sizing:border-box;")
             Return ctrl
         End Function
 
