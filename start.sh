@@ -44,7 +44,7 @@ nohup setsid fastcgi-mono-server4 /applications=/:"$root/src/" /socket=tcp:127.0
 echo $! >"$run/mono.pid"
 nohup setsid nginx -c "$run/nginx.conf" >"$run/nginx.log" 2>&1 &
 for _ in $(seq 60); do
-    curl -s -o /dev/null "http://127.0.0.1:8080/SignIn.aspx?ReturnUrl=/" && break
+    curl -sf -o /dev/null "http://127.0.0.1:8080/SignIn.aspx?ReturnUrl=/" && break
     sleep 1
 done
 echo "Sign in: http://127.0.0.1:8080/SignIn.aspx?HoCode=H1&UserCode=USER1&OutletCode=BB&ReturnUrl=%2FBloodBank%2FCrossMatchDetails.aspx%3FRequestCode%3DR1"
