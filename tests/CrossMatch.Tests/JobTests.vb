@@ -67,4 +67,15 @@ Public Class JobTests
         Assert.Contains("ANITA <span style='color:red'>" & hospital.Code.ToLower() & "</span>", list)
     End Sub
 
+    <Fact>
+    Sub CloseGoesBackToTheAddressGivenAsBackto()
+        Dim hospital As New Hospital()
+        hospital.AddRequest(units:=1, bags:=1)
+        Dim backTo = "../Requests.aspx?ward='W1'&list=""all"""
+
+        Dim page = New Browser().Open(hospital.Code, "RequestCode=R1&backto=" & Uri.EscapeDataString(backTo))
+
+        Assert.Equal(backTo, Regex.Unescape(Regex.Match(page, "var backTo = '([^']*)';").Groups(1).Value))
+    End Sub
+
 End Class
