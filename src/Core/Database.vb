@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports Npgsql
 
 Namespace Cylaza.Mediware.CAS.Core

@@ -54,7 +54,7 @@ Public Class RuleTests
             Assert.Contains("ShowError('Warning','Bill# cannot be blank');", browser.PostBack(page, "btnRegistration", Browser.Row(1, "chkIssue"), "on"))
             Assert.Equal("F", hospital.Bag(1, "issue"))
         Finally
-            hospital.Scalar("DELETE FROM mandatory_field WHERE module_code = 'BB'")
+            hospital.Scalar("DELETE FROM mandatory_field WHERE (module_code, mdc_screen, mdc_field) = ('BB', 'CROSS MATCH DETAILS', 'BB_Billno')")
         End Try
     End Sub
 
