@@ -11,16 +11,16 @@ Namespace Cylaza.Mediware.CAS.Core
             Return Database.Fill(
                 "SELECT r.pt_no AS PatientID, p.name AS PatientName, p.age AS Age, p.gender AS Gender," &
                 " p.blood_group AS BloodGroup, a.bed_no AS BedNo, r.indication AS Indication," &
-                " (SELECT string_agg(c.component || ' (' || c.units || ')', '-nbsp-' ORDER BY c.component)" &
-                "  FROM blood_request_component c WHERE c.ho_code = r.ho_code AND c.request_code = r.request_code) AS RequstedComponents," &
-                " d.name AS Doctor, d.department AS DPC_DESC," &
-                " (SELECT COALESCE(SUM(c.units), 0) FROM blood_request_component c" &
-                "  WHERE c.ho_code = r.ho_code AND c.request_code = r.request_code) AS CNT," &
+                " c.components AS RequstedComponents, d.name AS Doctor, d.department AS DPC_DESC, COALESCE(c.units, 0) AS CNT," &
                 " r.requested_at AS RequestedAT, r.required_at AS RequiredAT, r.crossmatch_complete AS BRC_CROSSMATCHCOMPLETE" &
                 " FROM blood_request r" &
                 " JOIN patient p ON p.ho_code = r.ho_code AND p.pt_no = r.pt_no" &
                 " JOIN doctor d ON d.doctor_code = r.doctor_code" &
                 " LEFT JOIN admission a ON a.ho_code = r.ho_code AND a.pt_no = r.pt_no AND a.discharged_at IS NULL" &
+                " LEFT JOIN (SELECT ho_code, request_code, SUM(units) AS units," &
+                "  string_agg(component || ' (' || units || ')', '-nbsp-' ORDER BY component) AS components" &
+                "  FROM blood_request_component GROUP BY ho_code, request_code) c" &
+                "  ON c.ho_code = r.ho_code AND c.request_code = r.request_code" &
                 " WHERE r.ho_code = @hoCode AND r.request_code = @requestCode",
                 New NpgsqlParameter("hoCode", hoCode), New NpgsqlParameter("requestCode", requestCode))
         End Function
