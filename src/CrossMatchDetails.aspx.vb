@@ -478,7 +478,7 @@ Partial Class BloodBank_CrossMatchDetails
         Catch ex As Exception
             Dim generalFunction As GenFunction = New GenFunction()
             generalFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return 0
+            Return "<Ul>" & vbCrLf & "<li><a><span style='color:red'>" + "Failed to load nurses !" + "</span></a></li>" & vbCrLf & "</Ul>"
         End Try
     End Function
 

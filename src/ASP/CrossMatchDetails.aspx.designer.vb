@@ -849,8 +849,8 @@ Namespace ASP
             Dim Container As RepeaterItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Container = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, System.Convert.ToString(IIf(Len(Container.DataItem("BBCM_CROSSMATCHREMARKS")) > 10, Container.DataItem("BBCM_CROSSMATCHREMARKS"), ""), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(1, System.Convert.ToString(IIf(Len(Container.DataItem("BBCM_CROSSMATCHREMARKS")) > 10, Left(Container.DataItem("BBCM_CROSSMATCHREMARKS"), 10) & "...", Container.DataItem("BBCM_CROSSMATCHREMARKS")), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlAttributeEncode(System.Convert.ToString(IIf(Len(Container.DataItem("BBCM_CROSSMATCHREMARKS")) > 10, Container.DataItem("BBCM_CROSSMATCHREMARKS"), ""), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(1, HttpUtility.HtmlEncode(System.Convert.ToString(IIf(Len(Container.DataItem("BBCM_CROSSMATCHREMARKS")) > 10, Left(Container.DataItem("BBCM_CROSSMATCHREMARKS"), 10) & "...", Container.DataItem("BBCM_CROSSMATCHREMARKS")), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -1104,7 +1104,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                                "))
             hidden = Me.__BuildControl__control39()
             parser.AddParsedSubObject(hidden)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            </td>" & vbCrLf & "                                                            <td style=""width: 5%; padding: 5px;"" xign=""center"">" & vbCrLf & "                                                                "))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            </td>" & vbCrLf & "                                                            <td style=""width: 5%; padding: 5px;"" align=""center"">" & vbCrLf & "                                                                "))
             input = Me.__BuildControl__control40()
             parser.AddParsedSubObject(input)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            </td>" & vbCrLf & "                                                            <td style=""width: 7%; padding: 5px;"" align=""center"">" & vbCrLf & "                                                                "))

@@ -7,6 +7,7 @@ Public Class JobTests
     Sub OpeningARequestShowsThePatientTheBillFieldsAndTheBags()
         Dim hospital As New Hospital()
         hospital.AddRequest(units:=2, bags:=2)
+        hospital.Scalar("UPDATE cross_match SET remarks = 'Hb < 7, donor''s sample matched' WHERE ho_code = @p0", hospital.Code)
         Dim page = New Browser().Open(hospital.Code)
 
         Assert.Equal("ANITA KUMAR", Browser.Input(page, "txtPatientName")("value"))
@@ -19,6 +20,8 @@ Public Class JobTests
         Assert.Equal("B2", Browser.Input(page, Browser.Row(2, "hidBagNo"))("value"))
         Assert.Equal("2", Browser.Input(page, Browser.Row(2, "hidSLno"))("value"))
         Assert.DoesNotContain("No Cross Matched Bags Added Yet", page)
+        Assert.Contains("<td title='Hb &lt; 7, donor&#39;s sample matched'", page)
+        Assert.Contains(">" & vbCrLf & Space(64) & "Hb &lt; 7, do...", page)
     End Sub
 
     <Fact>
