@@ -173,7 +173,6 @@ Partial Class BloodBank_CrossMatchDetails
             Dim _CrossMatchedBagsStatusDetailsDto = New List(Of BloodBankCrossMatchedBagsStatusDetailsDto)
             Dim _bloodBankBll = New BloodBankBLL()
             Dim generalFunction = New GenFunction()
-            Dim CurrentDT = New DataTable()
             Dim Isdataupdated = False
 
 
@@ -400,14 +399,12 @@ Partial Class BloodBank_CrossMatchDetails
             Dim ds As DataTable
             Dim objSettingsBll As SettingsBLL = New SettingsBLL()
             ds = objSettingsBll.GetMandatoryFieldsForModule("BB")
-            Dim dt As DataTable
             If ds.Rows.Count > 0 Then
                 ' Kept in ViewState so that the save can check the bill-number rule without
                 ' another settings lookup. Nothing means no rules apply.
                 ViewState("Mandatory") = ds
-                dt = ds
                 Dim Drows() As DataRow
-                Drows = dt.Select("[MDC_SCREEN]='CROSS MATCH DETAILS' AND [MDC_FIELD]='BB_Billno'")
+                Drows = ds.Select("[MDC_SCREEN]='CROSS MATCH DETAILS' AND [MDC_FIELD]='BB_Billno'")
                 If Drows.Count > 0 Then
                     objGenFunction.RunScript(Me, "$('#txtBillNo').addClass('Mandatory');", True)
                     ' This replaces the whole class attribute, including the "NewText" class set
