@@ -317,14 +317,14 @@ Partial Class BloodBank_CrossMatchDetails
         End Try
     End Sub
 
-    Private Sub RunScript(ByVal [Script] As String, Optional ByVal addScriptTag As Boolean = False)
+    Private Sub RunScript(ByVal script As String, Optional ByVal addScriptTag As Boolean = False)
         If (addScriptTag) Then
-            [Script] = "$(document).ready(function() {   " & [Script] & "});"
+            script = "$(document).ready(function() {   " & script & "});"
         End If
         ' RegisterClientScriptBlock keeps only one block per type and key. The timestamp plus a
         ' random number gives each call in the same request its own key, so several ShowError or
         ' disable scripts can all run.
-        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") + CStr(Rnd(1500)), [Script], True)
+        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") + CStr(Rnd(1500)), script, True)
     End Sub
 
 
@@ -333,20 +333,20 @@ Partial Class BloodBank_CrossMatchDetails
         Dim dtbill As New DataTable
         Dim GeneralFunction As New GenFunction()
         Dim Sb As New System.Text.StringBuilder
-        Dim billdateformat As Date = Nothing
+        Dim billDate As Date = Nothing
 
         ' Val gives 0 for non-numeric text, so the lookup runs only for a positive numeric bill
         ' number with a date. Otherwise the details area is shown empty.
         If Val(txtBillNo.Value) > 0 And Len(txtBillDate.Value) > 0 Then
             Sb.Append("")
-            If Not GeneralFunction.ConvertToDate(txtBillDate.Value.Trim(), billdateformat, "dd/MM/yyyy") Then
+            If Not GeneralFunction.ConvertToDate(txtBillDate.Value.Trim(), billDate, "dd/MM/yyyy") Then
                 DivBillDetails.Visible = False
                 DivBillDetails.InnerHtml = ""
                 RunScript("ShowError('Warning','Invalid Bill Date');")
                 Exit Sub
             End If
 
-            dtbill = objBloodBank.BillDetails(txtBillNo.Value.Trim(), billdateformat, Trim(Session("HoCode")))
+            dtbill = objBloodBank.BillDetails(txtBillNo.Value.Trim(), billDate, Trim(Session("HoCode")))
             If dtbill.Rows.Count > 0 Then
                 ' The bill must belong to the patient on this request. A matching number and date
                 ' for another patient is rejected.
@@ -396,15 +396,15 @@ Partial Class BloodBank_CrossMatchDetails
         Dim objGenFunction As New GenFunction()
         Try
 
-            Dim ds As DataTable
+            Dim mandatoryFields As DataTable
             Dim objSettingsBll As SettingsBLL = New SettingsBLL()
-            ds = objSettingsBll.GetMandatoryFieldsForModule("BB")
-            If ds.Rows.Count > 0 Then
+            mandatoryFields = objSettingsBll.GetMandatoryFieldsForModule("BB")
+            If mandatoryFields.Rows.Count > 0 Then
                 ' Kept in ViewState so that the save can check the bill-number rule without
                 ' another settings lookup. Nothing means no rules apply.
-                ViewState("Mandatory") = ds
+                ViewState("Mandatory") = mandatoryFields
                 Dim Drows() As DataRow
-                Drows = ds.Select("[MDC_SCREEN]='CROSS MATCH DETAILS' AND [MDC_FIELD]='BB_Billno'")
+                Drows = mandatoryFields.Select("[MDC_SCREEN]='CROSS MATCH DETAILS' AND [MDC_FIELD]='BB_Billno'")
                 If Drows.Count > 0 Then
                     objGenFunction.RunScript(Me, "$('#txtBillNo').addClass('Mandatory');", True)
                     ' This replaces the whole class attribute, including the "NewText" class set
